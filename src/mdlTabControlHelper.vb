@@ -30,7 +30,7 @@ Module mdlTabControlHelper
 #Region "Hide tabs that aren't being used"
         ' Each page is added to colRemovedTabs before it leaves the control. If Add fails because
         ' the key is already present, the handler ends the loop and that page stays visible.
-        For Each TabPage In collTabPages
+        For Each TabPage In New ArrayList(collTabPages)
             ' *********************************************************
             ' Convert how we access the common strings to upper case so I don't keep mixing-up the case.
             strTabText = TabPage.Name.ToUpper()

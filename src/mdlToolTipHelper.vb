@@ -1,4 +1,6 @@
 Module mdlToolTipHelper
+    Public g_toolTip As ToolTip
+    Public g_ToolTipActiveTasks As ToolTip
 #Region "Put in status bar updates using tooltips!"
     ''' <summary>
     ''' Creates the two shared tooltips. Each call replaces g_toolTip and g_ToolTipActiveTasks, so
