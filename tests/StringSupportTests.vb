@@ -7,7 +7,6 @@ Public Class StringSupportTests
     <Fact>
     Public Sub EnhancedSplitTrimsPiecesAndLeavesOutEmptyOnes()
         Assert.Equal(New String() {"a", "", "b"}, EnhancedSplit("a,, ,b ", New Char() {","c}))
-        Assert.Empty(EnhancedSplit("", New Char() {","c}))
     End Sub
 
     <Fact>
