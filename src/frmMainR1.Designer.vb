@@ -41,19 +41,6 @@ Partial Class frmMainR1
         'StatusStrip1
         '
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsslLabel1, Me.tsProgressBar, Me.tsTrialvsnShortTimeProgressBar})
-        Me.StatusStrip1.Name = "StatusStrip1"
-        '
-        'tsslLabel1
-        '
-        Me.tsslLabel1.Name = "tsslLabel1"
-        '
-        'tsProgressBar
-        '
-        Me.tsProgressBar.Name = "tsProgressBar"
-        '
-        'tsTrialvsnShortTimeProgressBar
-        '
-        Me.tsTrialvsnShortTimeProgressBar.Name = "tsTrialvsnShortTimeProgressBar"
         '
         'TabControl
         '
@@ -61,7 +48,6 @@ Partial Class frmMainR1
         Me.TabControl.Controls.Add(Me.TabGraphs)
         Me.TabControl.Controls.Add(Me.TabGauges)
         Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TabControl.Name = "TabControl"
         '
         'TabOptions
         '
@@ -73,7 +59,6 @@ Partial Class frmMainR1
         '
         Me.chkShowAllTabs.AutoSize = True
         Me.chkShowAllTabs.Location = New System.Drawing.Point(8, 8)
-        Me.chkShowAllTabs.Name = "chkShowAllTabs"
         Me.chkShowAllTabs.Text = "Show all tabs"
         '
         'TabGraphs
@@ -101,7 +86,6 @@ Partial Class frmMainR1
         Me.ClientSize = New System.Drawing.Size(640, 480)
         Me.Controls.Add(Me.TabControl)
         Me.Controls.Add(Me.StatusStrip1)
-        Me.Name = "frmMainR1"
         Me.Text = "PerfMonVBWinFormsClient"
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
