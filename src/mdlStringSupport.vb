@@ -144,9 +144,9 @@ DeepDoHickey:
         Dim splitStrings As ArrayList = New ArrayList()
 
         For Each piece As String In pieces
-            ' Emptiness is tested before Trim, so a piece made only of spaces is kept as an empty
-            ' string. For example, "a, ,b" split on "," gives "a", "" and "b".
-            If piece <> String.Empty Then
+            ' Emptiness is tested after Trim, so a piece made only of spaces is left out too.
+            ' For example, "a, ,b" split on "," gives "a" and "b".
+            If piece.Trim() <> String.Empty Then
                 splitStrings.Add(piece.Trim())
             End If
         Next

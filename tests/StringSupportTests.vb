@@ -6,7 +6,7 @@ Public Class StringSupportTests
 
     <Fact>
     Public Sub EnhancedSplitTrimsPiecesAndLeavesOutEmptyOnes()
-        Assert.Equal(New String() {"a", "", "b"}, EnhancedSplit("a,, ,b ", New Char() {","c}))
+        Assert.Equal(New String() {"a", "b"}, EnhancedSplit("a,, ,b ", New Char() {","c}))
     End Sub
 
     <Fact>
