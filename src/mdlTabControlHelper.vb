@@ -95,7 +95,7 @@ ErrorHandler:
         collTabPages = testTabControl.TabPages
         '**********************************************************************************************
 
-#Region "Hide tabs that aren't being used"
+#Region "Restore the tabs that were hidden"
         ' *****************************************************
         ' Restore every tab that was stored in the collection of removed tabs.
         For Each TabPage In frmThisForm.colRemovedTabs
